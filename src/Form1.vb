@@ -6,6 +6,7 @@ Public Class Form1
     Private trd As Thread
     Dim source_path As String
     Dim saving_path As String
+    Dim failed As String
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim result As DialogResult
         Dim fbfd As FolderBrowserDialog = New FolderBrowserDialog()
@@ -38,7 +39,7 @@ Public Class Form1
                 Dim message As String = "This is Demo version!" & vbCrLf & vbCrLf & "DEMO LIMITATION- Convert only 5 emails per folders." & vbCrLf & vbCrLf & "BuyNow Licensed Version & Remove DEMO LIMITATION." & vbCrLf & vbCrLf
                 Dim demo As MsgBoxResult = MsgBox(message, MsgBoxStyle.OkOnly, "BriviRia MSG to EML Converter")
                 If demo = MsgBoxResult.Ok Then
-
+                    failed = ""
 
                     If CheckBox1.Checked = True Then
 
@@ -55,8 +56,7 @@ Public Class Form1
                             Saving_EML_As_MSG_Files(source_path, saving_path)
 
                         End If
-                        ' This is shown even if folders failed, because their errors are caught
-                        ' inside Saving_EML_As_MSG_Files.
+                        ' Files and folders that failed are listed in the log box below.
                         MessageBox.Show("Conversion process completed", "BriviRia MSG to EML Converter", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly, False)
 
 
@@ -65,8 +65,10 @@ Public Class Form1
                         MessageBox.Show("Conversion process completed", "BriviRia MSG to EML Converter", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly, False)
 
                     End If
-                    ProgressBar1.Value = 0
-                    logs.Text = "Conversion Completed" & vbCrLf & "All Converted emails are located on" & vbCrLf & saving_path
+                    Me.Invoke(Sub()
+                                  ProgressBar1.Value = 0
+                                  logs.Text = "Conversion Completed" & vbCrLf & "All Converted emails are located on" & vbCrLf & saving_path & If(failed = "", "", vbCrLf & "Not converted:" & vbCrLf & failed)
+                              End Sub)
 
                 End If
             End If
@@ -75,24 +77,34 @@ Public Class Form1
     Private Sub FolderRecursive(ByVal baseDir As DirectoryInfo)
 
         ' This rewrites the attribute flags of each source folder, clearing read-only, hidden and
-        ' similar flags, before its children are listed.
-        baseDir.Attributes = FileAttributes.Normal
+        ' similar flags, before its children are listed. On read-only media the flags stay as
+        ' they are, and the folder is still read.
+        Try
+            baseDir.Attributes = FileAttributes.Normal
+        Catch ex As System.Exception
+        End Try
 
         For Each Item As DirectoryInfo In baseDir.GetDirectories
-            Dim s As String = Item.FullName
-            ' This maps the source tree onto the output tree. For example, with C:\in as source
-            ' and C:\out as output, C:\in\a\b becomes C:\out\a\b. The match is literal and
-            ' case-sensitive.
-            s = s.Replace(source_path, saving_path)
-            ' The folder must exist before SaveAs writes into it, so it is created before the
-            ' conversion call.
-            IO.Directory.CreateDirectory(s)
+            ' A folder that can't be read or written is listed as not converted, and its
+            ' siblings go on.
+            Try
+                Dim s As String = Item.FullName
+                ' This maps the source tree onto the output tree. For example, with C:\in as source
+                ' and C:\out as output, C:\in\a\b becomes C:\out\a\b. The match is literal and
+                ' case-sensitive.
+                s = s.Replace(source_path, saving_path)
+                ' The folder must exist before SaveAs writes into it, so it is created before the
+                ' conversion call.
+                IO.Directory.CreateDirectory(s)
 
-            Saving_EML_As_MSG_Files(Item.FullName, s)
+                Saving_EML_As_MSG_Files(Item.FullName, s)
 
-            ' Recursion comes after converting Item, so folders are handled parent first, depth
-            ' first.
-            FolderRecursive(Item)
+                ' Recursion comes after converting Item, so folders are handled parent first, depth
+                ' first.
+                FolderRecursive(Item)
+            Catch ex As System.Exception
+                failed &= Item.FullName & ": " & ex.Message & vbCrLf
+            End Try
         Next Item
     End Sub
     Private Sub Saving_EML_As_MSG_Files(ByVal source_path As String, ByVal saving_path As String)
@@ -122,12 +134,18 @@ Public Class Form1
                         ' Replace acts on the whole path, not just the extension. For example,
                         ' D:\out.msg\a.msg becomes D:\out.eml\a.eml.
                         eml_saving = eml_saving.Replace(".msg", ".eml")
-                        ' False opens the existing file rather than creating a new one.
-                        Dim message As Redemption.RDOMail = session.GetMessageFromMsgFile(ExistingPath, False)
-                        message.SaveAs(eml_saving, Redemption.rdoSaveAsType.olRFC822)
-                        message = Nothing
-                        Threading.Thread.Sleep(1)
-                        logs.Text = eml_saving
+                        ' A file that can't be read or saved is listed as not converted, and the
+                        ' rest of the folder goes on.
+                        Try
+                            ' False opens the existing file rather than creating a new one.
+                            Dim message As Redemption.RDOMail = session.GetMessageFromMsgFile(ExistingPath, False)
+                            message.SaveAs(eml_saving, Redemption.rdoSaveAsType.olRFC822)
+                            message = Nothing
+                            Threading.Thread.Sleep(1)
+                            Me.Invoke(Sub() logs.Text = eml_saving)
+                        Catch ex As System.Exception
+                            failed &= ExistingPath & ": " & ex.Message & vbCrLf
+                        End Try
 
                         ' j counts only .msg files. Leaving after the fifth stops this folder at
                         ' five conversions, while subfolders still get their own five each.
@@ -142,14 +160,16 @@ Public Class Form1
                             i = 0
                         End If
                         i += 1
-                        ProgressBar1.Value = i
-                        ProgressBar1.Visible = True
-                        UpdateStyles()
+                        Me.Invoke(Sub()
+                                      ProgressBar1.Value = i
+                                      ProgressBar1.Visible = True
+                                      UpdateStyles()
+                                  End Sub)
 
                 End Select
             Next
         Catch ex As System.Exception
-            logs.Text = ex.Message
+            failed &= source_path & ": " & ex.Message & vbCrLf
         End Try
 
     End Sub
@@ -194,9 +214,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' ThreadTask runs on a worker thread and writes logs.Text and ProgressBar1 directly. With
-        ' this check turned off, Windows Forms does not throw InvalidOperationException for those
-        ' cross-thread accesses.
+        ' ThreadTask runs on a worker thread and hands its updates of logs.Text and ProgressBar1
+        ' to this thread through Invoke. Its message boxes stay on the worker thread, and under
+        ' Mono a modal box disables the other open forms from there, so this check stays off.
         Control.CheckForIllegalCrossThreadCalls = False
     End Sub
 

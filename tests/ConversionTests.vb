@@ -58,16 +58,49 @@ Public Class ConversionTests
     End Sub
 
     <Fact>
-    Public Sub AnUnreadableMsgShowsItsErrorInTheLogBox()
+    Public Sub FilesAndFoldersThatFailAreListedAndTheRestConverts()
         Dim source As String = NewFolder(), target As String = NewFolder()
-        Dim bad As String = Path.Combine(source, "bad.msg")
-        File.WriteAllText(bad, "not an Outlook message")
-        Dim expected As String = Assert.ThrowsAny(Of Exception)(Function() New Redemption.RDOSession().GetMessageFromMsgFile(bad, False)).Message
-        Using form As VBMSGtoEML.Form1 = ShownForm1()
-            Run(form, "Saving_EML_As_MSG_Files", source, target)
-            Assert.Equal(expected, form.logs.Text)
+        For Each folder As String In {"", "a", "b"}
+            Directory.CreateDirectory(Path.Combine(source, folder))
+            WriteMsg(Path.Combine(source, folder, "mail.msg"))
+            WriteMsg(Path.Combine(source, folder, "other.msg"))
+        Next
+        File.WriteAllText(Path.Combine(source, "bad.msg"), "not an Outlook message")
+        ' A file where folder a's output folder belongs: that folder can't be made.
+        File.WriteAllText(Path.Combine(target, "a"), "")
+        Using form As VBMSGtoEML.Form1 = ShownForm1(), d As New Dialogs("OK")
+            SetField(form, "source_path", source)
+            SetField(form, "saving_path", target)
+            form.CheckBox1.Checked = True
+            Run(form, "ThreadTask")
+            Dim lines As String() = form.logs.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+            Assert.Equal("Not converted:", lines(3))
+            Assert.StartsWith(source & "\\bad.msg: ", lines(4))
+            Assert.StartsWith(Path.Combine(source, "a") & ": ", lines(5))
+            Assert.Equal(6, lines.Length)
         End Using
-        Assert.Empty(Directory.GetFiles(target))
+        Assert.Equal(2, Directory.GetFiles(target, "*.eml").Length)
+        Assert.Equal(2, Directory.GetFiles(Path.Combine(target, "b"), "*.eml").Length)
+    End Sub
+
+    <Fact>
+    Public Sub AConversionStartedByAClickUpdatesTheWindowOnItsOwnThread()
+        Dim source As String = NewFolder(), target As String = NewFolder()
+        WriteMsg(Path.Combine(source, "mail.msg"))
+        Dim threads As New List(Of Integer)
+        Using form As VBMSGtoEML.Form1 = ShownForm1(), d As New Dialogs("OK")
+            SetField(form, "source_path", source)
+            SetField(form, "saving_path", target)
+            AddHandler form.logs.TextChanged, Sub() threads.Add(Threading.Thread.CurrentThread.ManagedThreadId)
+            form.convert.PerformClick()
+            Dim worker As Threading.Thread = CType(Member(form, "trd"), Threading.Thread)
+            While worker.IsAlive
+                Application.DoEvents()
+            End While
+            Assert.Equal(2, d.Texts.Count)
+        End Using
+        Assert.Equal(2, threads.Count)
+        Assert.All(threads, Sub(id) Assert.Equal(Threading.Thread.CurrentThread.ManagedThreadId, id))
     End Sub
 
     <Fact>
