@@ -90,9 +90,9 @@ Public Class Form1
             Try
                 Dim s As String = Item.FullName
                 ' This maps the source tree onto the output tree. For example, with C:\in as source
-                ' and C:\out as output, C:\in\a\b becomes C:\out\a\b. The match is literal and
-                ' case-sensitive.
-                s = s.Replace(source_path, saving_path)
+                ' and C:\out as output, C:\in\a\b becomes C:\out\a\b, and with the drive root C:\
+                ' as source, C:\a becomes C:\out\a.
+                s = saving_path.TrimEnd(Path.DirectorySeparatorChar) & s.Substring(source_path.TrimEnd(Path.DirectorySeparatorChar).Length)
                 ' The folder must exist before SaveAs writes into it, so it is created before the
                 ' conversion call.
                 IO.Directory.CreateDirectory(s)
@@ -122,18 +122,17 @@ Public Class Form1
             Dim eml_saving As String
             For Each f In fileArray
 
-                ' The match is case-sensitive, so ".MSG" files are skipped along with every other
-                ' extension.
-                Select Case f.Extension
+                ' The match ignores case, so ".MSG" files are converted too.
+                Select Case f.Extension.ToLower
                     Case ".msg"
                         j = j + 1
                         ' VB strings have no escapes, so this inserts two backslashes. Windows
                         ' path parsing treats the doubled separator as one.
                         ExistingPath = source_path + "\\" + f.Name
                         eml_saving = saving_path + "\\" + f.Name
-                        ' Replace acts on the whole path, not just the extension. For example,
-                        ' D:\out.msg\a.msg becomes D:\out.eml\a.eml.
-                        eml_saving = eml_saving.Replace(".msg", ".eml")
+                        ' Only the file's extension changes, so D:\out.msg\a.msg becomes
+                        ' D:\out.msg\a.eml.
+                        eml_saving = Path.ChangeExtension(eml_saving, ".eml")
                         ' A file that can't be read or saved is listed as not converted, and the
                         ' rest of the folder goes on.
                         Try
@@ -195,7 +194,8 @@ Public Class Form1
     Private Sub ConvertMSGtoEML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertMSGtoEML.Click
 
         ' A background thread keeps the form responsive and does not keep the process alive after
-        ' close. Each click starts another thread, and trd holds only the latest one.
+        ' close. A click while trd still runs is ignored, so only one conversion runs at a time.
+        If Me.trd IsNot Nothing AndAlso Me.trd.IsAlive Then Exit Sub
         Me.trd = New Thread(AddressOf Me.ThreadTask)
         Me.trd.IsBackground = True
         Me.trd.Start()
@@ -266,12 +266,14 @@ Public Class Form1
     End Sub
 
     Private Sub convert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles convert.Click
+        If Me.trd IsNot Nothing AndAlso Me.trd.IsAlive Then Exit Sub
         Me.trd = New Thread(AddressOf Me.ThreadTask)
         Me.trd.IsBackground = True
         Me.trd.Start()
     End Sub
 
     Private Sub ConvertMSGToEMLToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertMSGToEMLToolStripMenuItem.Click
+        If Me.trd IsNot Nothing AndAlso Me.trd.IsAlive Then Exit Sub
         Me.trd = New Thread(AddressOf Me.ThreadTask)
         Me.trd.IsBackground = True
         Me.trd.Start()
