@@ -49,11 +49,11 @@ Public Class Form1
 
                             ' FolderRecursive converts only subfolders, never baseDir itself, so
                             ' the root is converted here first.
-                            Saving_EML_As_MSG_Files(source_path, saving_path)
+                            Saving_MSG_As_EML_Files(source_path, saving_path)
 
                             FolderRecursive(baseDir)
                         Else
-                            Saving_EML_As_MSG_Files(source_path, saving_path)
+                            Saving_MSG_As_EML_Files(source_path, saving_path)
 
                         End If
                         ' Files and folders that failed are listed in the log box below.
@@ -61,7 +61,7 @@ Public Class Form1
 
 
                     Else
-                        Saving_EML_As_MSG_Files(source_path, saving_path)
+                        Saving_MSG_As_EML_Files(source_path, saving_path)
                         MessageBox.Show("Conversion process completed", "BriviRia MSG to EML Converter", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1, MessageBoxOptions.DefaultDesktopOnly, False)
 
                     End If
@@ -97,7 +97,7 @@ Public Class Form1
                 ' conversion call.
                 IO.Directory.CreateDirectory(s)
 
-                Saving_EML_As_MSG_Files(Item.FullName, s)
+                Saving_MSG_As_EML_Files(Item.FullName, s)
 
                 ' Recursion comes after converting Item, so folders are handled parent first, depth
                 ' first.
@@ -107,7 +107,7 @@ Public Class Form1
             End Try
         Next Item
     End Sub
-    Private Sub Saving_EML_As_MSG_Files(ByVal source_path As String, ByVal saving_path As String)
+    Private Sub Saving_MSG_As_EML_Files(ByVal source_path As String, ByVal saving_path As String)
 
         Dim baseDir As DirectoryInfo = New DirectoryInfo(source_path)
         Dim fileArray As FileInfo() = baseDir.GetFiles
