@@ -302,9 +302,9 @@ Public Class Form1
                 .FileName = System.IO.Path.Combine(Application.StartupPath, "msgemlhelp.pdf")
                 .UseShellExecute = True
             End With
-            Dim cj As New System.Diagnostics.Process
-            cj.StartInfo = p
-            cj.Start()
+            Dim helpProcess As New System.Diagnostics.Process
+            helpProcess.StartInfo = p
+            helpProcess.Start()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -325,9 +325,9 @@ Public Class Form1
                 .FileName = System.IO.Path.Combine(Application.StartupPath, "msgemlhelp.pdf")
                 .UseShellExecute = True
             End With
-            Dim cj As New System.Diagnostics.Process
-            cj.StartInfo = p
-            cj.Start()
+            Dim helpProcess As New System.Diagnostics.Process
+            helpProcess.StartInfo = p
+            helpProcess.Start()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
