@@ -154,7 +154,7 @@ Public Class Form1
 
                         ' i cycles through 1..100, so Value stays within the ProgressBar's default
                         ' Maximum of 100. Because of the five-file exit above, it reaches at most
-                        ' 5 here.
+                        ' 4 here.
                         If i > 99 Then
                             i = 0
                         End If
